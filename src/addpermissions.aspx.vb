@@ -282,16 +282,16 @@ Public Class passwords_Shared_addpermissions
                 End If
             End If
 
-            Dim culture_user As Globalization.CultureInfo
-            Dim culture_env As Globalization.CultureInfo
+            Dim culture_user As System.Globalization.CultureInfo
+            Dim culture_env As System.Globalization.CultureInfo
 
             ' Session("UserCultureInfo") must hold a string, possibly empty. An empty value falls
             ' back to Session("CultureInfo"). Only the date picker is given the culture here.
             If Session("UserCultureInfo").ToString() <> "" Then
-                culture_user = New Globalization.CultureInfo(Session("UserCultureInfo").ToString())
+                culture_user = New System.Globalization.CultureInfo(Session("UserCultureInfo").ToString())
                 TBA_Expires_At_Date.Culture = culture_user
             Else
-                culture_env = New Globalization.CultureInfo(Session("CultureInfo").ToString())
+                culture_env = New System.Globalization.CultureInfo(Session("CultureInfo").ToString())
                 TBA_Expires_At_Date.Culture = culture_env
             End If
 
@@ -916,8 +916,8 @@ Public Class passwords_Shared_addpermissions
                 ' hold a whole number, since empty text makes the conversion throw. The running
                 ' value is held as a string and converted between steps with the current culture.
                 strExpirationDate = DateAdd(DateInterval.Day, CType(TBA_Expires_In_Days.Text, Integer), Common.GetCurrentDateTime())
-                strExpirationDate = DateAdd(DateInterval.Hour, CType(TBA_Expires_In_Hours.Text, Integer), strExpirationDate)
-                strExpirationDate = DateAdd(DateInterval.Minute, CType(TBA_Expires_In_Minutes.Text, Integer), strExpirationDate)
+                strExpirationDate = DateAdd(DateInterval.Hour, CType(TBA_Expires_In_Hours.Text, Integer), CDate(strExpirationDate))
+                strExpirationDate = DateAdd(DateInterval.Minute, CType(TBA_Expires_In_Minutes.Text, Integer), CDate(strExpirationDate))
 
             Case "Expires_At"
                 Validator_TBA_Expires_In_Days.Enabled = False
@@ -1005,11 +1005,11 @@ Public Class passwords_Shared_addpermissions
                         strAccessWarning = strAccessWarning + "User: " + ViewPasswordsAccessListBox.Items(intCount).Text + "<br />"
                     End If
                 ElseIf strMemberType = "Active Directory Security Group" Then
-                    If PasswordList.GrantListAccess("Active Directory Security Group", CType(ViewPasswordsAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), Session("PasswordList"), CType(ViewPasswordsAccessListBox.Items(intCount).Value, Integer), "V", strExpirationDate, AccessNotes.Text, MobileAccess.SelectedValue) = False Then
+                    If PasswordList.GrantListAccess("Active Directory Security Group", CType(ViewPasswordsAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), Session("PasswordList"), ViewPasswordsAccessListBox.Items(intCount).Value, "V", strExpirationDate, AccessNotes.Text, MobileAccess.SelectedValue) = False Then
                         strAccessWarning = strAccessWarning + "Active Directory Security Group: " + ViewPasswordsAccessListBox.Items(intCount).Text + "<br />"
                     End If
                 ElseIf strMemberType = "Local Security Group" Then
-                    If PasswordList.GrantListAccess("Local Security Group", CType(ViewPasswordsAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), Session("PasswordList"), CType(ViewPasswordsAccessListBox.Items(intCount).Value, Integer), "V", strExpirationDate, AccessNotes.Text, MobileAccess.SelectedValue) = False Then
+                    If PasswordList.GrantListAccess("Local Security Group", CType(ViewPasswordsAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), Session("PasswordList"), ViewPasswordsAccessListBox.Items(intCount).Value, "V", strExpirationDate, AccessNotes.Text, MobileAccess.SelectedValue) = False Then
                         strAccessWarning = strAccessWarning + "Local Security Group: " + ViewPasswordsAccessListBox.Items(intCount).Text + "<br />"
                     End If
                 End If
@@ -1022,11 +1022,11 @@ Public Class passwords_Shared_addpermissions
                         strAccessWarning = strAccessWarning + "User: " + ModifyPasswordsAccessListBox.Items(intCount).Text + "<br />"
                     End If
                 ElseIf strMemberType = "Active Directory Security Group" Then
-                    If PasswordList.GrantListAccess("Active Directory Security Group", CType(ModifyPasswordsAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), Session("PasswordList"), CType(ModifyPasswordsAccessListBox.Items(intCount).Value, Integer), "M", strExpirationDate, AccessNotes.Text, MobileAccess.SelectedValue) = False Then
+                    If PasswordList.GrantListAccess("Active Directory Security Group", CType(ModifyPasswordsAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), Session("PasswordList"), ModifyPasswordsAccessListBox.Items(intCount).Value, "M", strExpirationDate, AccessNotes.Text, MobileAccess.SelectedValue) = False Then
                         strAccessWarning = strAccessWarning + "Active Directory Security Group: " + ModifyPasswordsAccessListBox.Items(intCount).Text + "<br />"
                     End If
                 ElseIf strMemberType = "Local Security Group" Then
-                    If PasswordList.GrantListAccess("Local Security Group", CType(ModifyPasswordsAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), Session("PasswordList"), CType(ModifyPasswordsAccessListBox.Items(intCount).Value, Integer), "M", strExpirationDate, AccessNotes.Text, MobileAccess.SelectedValue) = False Then
+                    If PasswordList.GrantListAccess("Local Security Group", CType(ModifyPasswordsAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), Session("PasswordList"), ModifyPasswordsAccessListBox.Items(intCount).Value, "M", strExpirationDate, AccessNotes.Text, MobileAccess.SelectedValue) = False Then
                         strAccessWarning = strAccessWarning + "Local Security Group: " + ModifyPasswordsAccessListBox.Items(intCount).Text + "<br />"
                     End If
                 End If
@@ -1039,11 +1039,11 @@ Public Class passwords_Shared_addpermissions
                         strAccessWarning = strAccessWarning + "User: " + ListAdminAccessListBox.Items(intCount).Text + "<br />"
                     End If
                 ElseIf strMemberType = "Active Directory Security Group" Then
-                    If PasswordList.GrantListAccess("Active Directory Security Group", CType(ListAdminAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), Session("PasswordList"), CType(ListAdminAccessListBox.Items(intCount).Value, Integer), "A", strExpirationDate, AccessNotes.Text, MobileAccess.SelectedValue) = False Then
+                    If PasswordList.GrantListAccess("Active Directory Security Group", CType(ListAdminAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), Session("PasswordList"), ListAdminAccessListBox.Items(intCount).Value, "A", strExpirationDate, AccessNotes.Text, MobileAccess.SelectedValue) = False Then
                         strAccessWarning = strAccessWarning + "Active Directory Security Group: " + ListAdminAccessListBox.Items(intCount).Text + "<br />"
                     End If
                 ElseIf strMemberType = "Local Security Group" Then
-                    If PasswordList.GrantListAccess("Local Security Group", CType(ListAdminAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), Session("PasswordList"), CType(ListAdminAccessListBox.Items(intCount).Value, Integer), "A", strExpirationDate, AccessNotes.Text, MobileAccess.SelectedValue) = False Then
+                    If PasswordList.GrantListAccess("Local Security Group", CType(ListAdminAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), Session("PasswordList"), ListAdminAccessListBox.Items(intCount).Value, "A", strExpirationDate, AccessNotes.Text, MobileAccess.SelectedValue) = False Then
                         strAccessWarning = strAccessWarning + "Local Security Group: " + ListAdminAccessListBox.Items(intCount).Text + "<br />"
                     End If
                 End If
@@ -1105,8 +1105,8 @@ Public Class passwords_Shared_addpermissions
                 Validator_TBA_Expires_In_Minutes.Enabled = True
 
                 strExpirationDate = DateAdd(DateInterval.Day, CType(TBA_Expires_In_Days.Text, Integer), Common.GetCurrentDateTime())
-                strExpirationDate = DateAdd(DateInterval.Hour, CType(TBA_Expires_In_Hours.Text, Integer), strExpirationDate)
-                strExpirationDate = DateAdd(DateInterval.Minute, CType(TBA_Expires_In_Minutes.Text, Integer), strExpirationDate)
+                strExpirationDate = DateAdd(DateInterval.Hour, CType(TBA_Expires_In_Hours.Text, Integer), CDate(strExpirationDate))
+                strExpirationDate = DateAdd(DateInterval.Minute, CType(TBA_Expires_In_Minutes.Text, Integer), CDate(strExpirationDate))
 
             Case "Expires_At"
                 Validator_TBA_Expires_In_Days.Enabled = False
@@ -1172,11 +1172,11 @@ Public Class passwords_Shared_addpermissions
                         strAccessWarning = strAccessWarning + "User: " + ViewPasswordsAccessListBox.Items(intCount).Text + "<br />"
                     End If
                 ElseIf strMemberType = "Active Directory Security Group" Then
-                    If Password.GrantPasswordAccess("Active Directory Security Group", CType(ViewPasswordsAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), CType(Session("PasswordID"), Integer), Session("Title"), Session("PasswordList"), CType(ViewPasswordsAccessListBox.Items(intCount).Value, Integer), "V", strExpirationDate, CType(TBA_AccessExpiresOnPasswordChange.Checked, String), AccessNotes.Text, OneTimeAccess.Checked, blnResetPasswordAccessExpires) = False Then
+                    If Password.GrantPasswordAccess("Active Directory Security Group", CType(ViewPasswordsAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), CType(Session("PasswordID"), Integer), Session("Title"), Session("PasswordList"), ViewPasswordsAccessListBox.Items(intCount).Value, "V", strExpirationDate, CType(TBA_AccessExpiresOnPasswordChange.Checked, String), AccessNotes.Text, OneTimeAccess.Checked, blnResetPasswordAccessExpires) = False Then
                         strAccessWarning = strAccessWarning + "Active Directory Security Group: " + ViewPasswordsAccessListBox.Items(intCount).Text + "<br />"
                     End If
                 ElseIf strMemberType = "Local Security Group" Then
-                    If Password.GrantPasswordAccess("Local Security Group", CType(ViewPasswordsAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), CType(Session("PasswordID"), Integer), Session("Title"), Session("PasswordList"), CType(ViewPasswordsAccessListBox.Items(intCount).Value, Integer), "V", strExpirationDate, CType(TBA_AccessExpiresOnPasswordChange.Checked, String), AccessNotes.Text, OneTimeAccess.Checked, blnResetPasswordAccessExpires) = False Then
+                    If Password.GrantPasswordAccess("Local Security Group", CType(ViewPasswordsAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), CType(Session("PasswordID"), Integer), Session("Title"), Session("PasswordList"), ViewPasswordsAccessListBox.Items(intCount).Value, "V", strExpirationDate, CType(TBA_AccessExpiresOnPasswordChange.Checked, String), AccessNotes.Text, OneTimeAccess.Checked, blnResetPasswordAccessExpires) = False Then
                         strAccessWarning = strAccessWarning + "Local Security Group: " + ViewPasswordsAccessListBox.Items(intCount).Text + "<br />"
                     End If
                 End If
@@ -1189,11 +1189,11 @@ Public Class passwords_Shared_addpermissions
                         strAccessWarning = strAccessWarning + "User: " + ModifyPasswordsAccessListBox.Items(intCount).Text + "<br />"
                     End If
                 ElseIf strMemberType = "Active Directory Security Group" Then
-                    If Password.GrantPasswordAccess("Active Directory Security Group", CType(ModifyPasswordsAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), CType(Session("PasswordID"), Integer), Session("Title"), Session("PasswordList"), CType(ModifyPasswordsAccessListBox.Items(intCount).Value, Integer), "M", strExpirationDate, CType(TBA_AccessExpiresOnPasswordChange.Checked, String), AccessNotes.Text, OneTimeAccess.Checked, blnResetPasswordAccessExpires) = False Then
+                    If Password.GrantPasswordAccess("Active Directory Security Group", CType(ModifyPasswordsAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), CType(Session("PasswordID"), Integer), Session("Title"), Session("PasswordList"), ModifyPasswordsAccessListBox.Items(intCount).Value, "M", strExpirationDate, CType(TBA_AccessExpiresOnPasswordChange.Checked, String), AccessNotes.Text, OneTimeAccess.Checked, blnResetPasswordAccessExpires) = False Then
                         strAccessWarning = strAccessWarning + "Active Directory Security Group: " + ModifyPasswordsAccessListBox.Items(intCount).Text + "<br />"
                     End If
                 ElseIf strMemberType = "Local Security Group" Then
-                    If Password.GrantPasswordAccess("Local Security Group", CType(ModifyPasswordsAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), CType(Session("PasswordID"), Integer), Session("Title"), Session("PasswordList"), CType(ModifyPasswordsAccessListBox.Items(intCount).Value, Integer), "M", strExpirationDate, CType(TBA_AccessExpiresOnPasswordChange.Checked, String), AccessNotes.Text, OneTimeAccess.Checked, blnResetPasswordAccessExpires) = False Then
+                    If Password.GrantPasswordAccess("Local Security Group", CType(ModifyPasswordsAccessListBox.Items(intCount).Attributes.Item("SecurityGroupID"), Integer), CType(Session("PasswordListID"), Integer), CType(Session("PasswordID"), Integer), Session("Title"), Session("PasswordList"), ModifyPasswordsAccessListBox.Items(intCount).Value, "M", strExpirationDate, CType(TBA_AccessExpiresOnPasswordChange.Checked, String), AccessNotes.Text, OneTimeAccess.Checked, blnResetPasswordAccessExpires) = False Then
                         strAccessWarning = strAccessWarning + "Local Security Group: " + ModifyPasswordsAccessListBox.Items(intCount).Text + "<br />"
                     End If
                 End If
