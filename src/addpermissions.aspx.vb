@@ -403,7 +403,7 @@ Public Class passwords_Shared_addpermissions
 
         If dt.Rows.Count = 0 Then
             System.Web.HttpContext.Current.Session("FunctionCall") = "Page = " + Page.Request.Url.AbsolutePath + ", Method = " + System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
-            Response.Redirect("/error/recordnotfound.aspx", False)
+            Response.Redirect("/error/recordnotfound.aspx")
         Else
             For Each dr As DataRow In dt.Rows
 

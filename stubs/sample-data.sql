@@ -40,12 +40,12 @@ INSERT INTO Passwords (PasswordID, PasswordListID, Title) VALUES
     (2, 1, 'Core Switch'),
     (3, 2, 'SQL sa Account');
 
-INSERT INTO PasswordListACL (ACLID, PasswordListID, MemberType, UserID, SecurityGroupID, Permissions, ExpiryDate, Notes, MobileAccess) VALUES
-    (1, 1, 'User Account', 1, NULL, 'A', NULL, '', 1),
-    (2, 2, 'User Account', 1, NULL, 'A', NULL, '', 1),
-    (3, 3, 'User Account', 1, NULL, 'A', NULL, '', 1),
-    (4, 1, 'User Account', 2, NULL, 'V', NULL, '', 0),
-    (5, 3, 'Local Security Group', NULL, 1, 'A', NULL, 'IT Team administers the finance list', 0);
+INSERT INTO PasswordListACL (ACLID, PasswordListID, MemberType, UserID, SecurityGroupID, SecurityGroupName, Permissions, ExpiryDate, Notes, MobileAccess) VALUES
+    (1, 1, 'User Account', 1, NULL, NULL, 'A', NULL, '', 1),
+    (2, 2, 'User Account', 1, NULL, NULL, 'A', NULL, '', 1),
+    (3, 3, 'User Account', 1, NULL, NULL, 'A', NULL, '', 1),
+    (4, 1, 'User Account', 2, NULL, NULL, 'V', NULL, '', 0),
+    (5, 3, 'Local Security Group', NULL, 1, 'IT Team', 'A', NULL, 'IT Team administers the finance list', 0);
 
 INSERT INTO PasswordACL (ACLID, PasswordListID, PasswordID, MemberType, UserID, SecurityGroupID, Permissions, ExpiryDate,
     ExpireOnPasswordChange, Notes, OneTimeAccess, ResetExpiry) VALUES

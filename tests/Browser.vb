@@ -38,7 +38,7 @@ Public Class Browser
 
     ''' <summary>Posts the form as a click on the submit or image button of that name.</summary>
     Public Function Click(ByVal name As String) As Browser
-        Dim button As Match = Regex.Match(Html, "<input[^>]*name=""" & Regex.Escape(name) & """[^>]*>")
+        Dim button As Match = Regex.Match(Html, "<input(?:[^>""]|""[^""]*"")*name=""" & Regex.Escape(name) & """(?:[^>""]|""[^""]*"")*>")
         Assert.True(button.Success, "no button " & name)
         Assert.DoesNotContain("disabled", button.Value)
         Dim posted As New List(Of KeyValuePair(Of String, String))(fields)
@@ -77,7 +77,7 @@ Public Class Browser
 
     ''' <summary>The opening tag of the element with that id.</summary>
     Public Function Tag(ByVal id As String) As String
-        Return Regex.Match(Html, "<[a-z]+[^>]*\sid=""" & Regex.Escape(id) & """[^>]*>").Value
+        Return Regex.Match(Html, "<[a-z]+(?:[^>""]|""[^""]*"")*\sid=""" & Regex.Escape(id) & """(?:[^>""]|""[^""]*"")*>").Value
     End Function
 
     Private Function SelectTag(ByVal name As String) As String
@@ -93,6 +93,7 @@ Public Class Browser
         Dim request As HttpWebRequest = CType(WebRequest.Create(target), HttpWebRequest)
         request.CookieContainer = cookies
         request.AllowAutoRedirect = False
+        request.UserAgent = "Mozilla/5.0 (X11; Linux x86_64) AppleWebKit/537.36 (KHTML, like Gecko) Chrome/156.0 Safari/537.36"
         If posted IsNot Nothing Then
             request.Method = "POST"
             request.ContentType = "application/x-www-form-urlencoded"
@@ -124,8 +125,8 @@ Public Class Browser
         fields = New List(Of KeyValuePair(Of String, String))
         Dim form As Match = Regex.Match(Html, "<form[^>]*>")
         action = If(form.Success, New Uri(url, Attribute(form.Value, "action")), url)
-        For Each m As Match In Regex.Matches(Html, "<input[^>]*>|<select[\s\S]*?</select>|<textarea[^>]*>[^<]*</textarea>")
-            Dim tag As String = Regex.Match(m.Value, "^<[^>]*>").Value
+        For Each m As Match In Regex.Matches(Html, "<input(?:[^>""]|""[^""]*"")*>|<select[\s\S]*?</select>|<textarea[^>]*>[^<]*</textarea>")
+            Dim tag As String = Regex.Match(m.Value, "^<(?:[^>""]|""[^""]*"")*>").Value
             Dim name As String = Attribute(tag, "name")
             If name Is Nothing OrElse Regex.IsMatch(tag, "\sdisabled") Then Continue For
             If m.Value.StartsWith("<select") Then
@@ -133,7 +134,7 @@ Public Class Browser
                     If o.Groups(1).Value.Contains("selected") Then Fill(name, fields.Where(Function(f) f.Key = name).Select(Function(f) f.Value).Concat({Attribute(o.Groups(1).Value, "value")}).ToArray())
                 Next
             ElseIf m.Value.StartsWith("<textarea") Then
-                Fill(name, HttpUtility.HtmlDecode(Regex.Replace(m.Value, "^<[^>]*>|</textarea>$", "")))
+                Fill(name, HttpUtility.HtmlDecode(Regex.Replace(m.Value, "^<[^>]*>(\r?\n)?|</textarea>$", "")))
             Else
                 Select Case Attribute(tag, "type")
                     Case "submit", "image", "button"

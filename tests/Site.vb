@@ -54,14 +54,14 @@ Public Class Site
     End Sub
 
     Public Sub Execute(ByVal sql As String, ParamArray values As Object())
-        Using command As SqliteCommand = Command(sql, values)
+        Using command As SqliteCommand = NewCommand(sql, values)
             command.ExecuteNonQuery()
             command.Connection.Dispose()
         End Using
     End Sub
 
     Public Function Query(ByVal sql As String, ParamArray values As Object()) As DataTable
-        Using command As SqliteCommand = Command(sql, values)
+        Using command As SqliteCommand = NewCommand(sql, values)
             Dim table As New DataTable()
             table.Load(command.ExecuteReader())
             command.Connection.Dispose()
@@ -69,7 +69,7 @@ Public Class Site
         End Using
     End Function
 
-    Private Function Command(ByVal sql As String, ByVal values As Object()) As SqliteCommand
+    Private Function NewCommand(ByVal sql As String, ByVal values As Object()) As SqliteCommand
         Dim connection As New SqliteConnection("Data Source=" & Path.Combine(Root, "App_Data", "passwordstate.db"))
         connection.Open()
         Dim result As New SqliteCommand(sql, connection)

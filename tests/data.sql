@@ -15,6 +15,7 @@ INSERT INTO UserAccounts VALUES (4, 'dave', 'Dave', 'Day', 1, 1, 0, '');
 INSERT INTO SecurityGroups VALUES (1, 'Domain Admins', 1, 0);
 INSERT INTO SecurityGroups VALUES (2, 'Helpdesk', 0, 0);
 INSERT INTO SecurityGroups VALUES (3, 'Remote Staff', 1, 1);
+INSERT INTO SecurityGroups VALUES (4, 'Auditors', 0, 0);
 INSERT INTO SecurityGroupMembership VALUES (1, 1);
 INSERT INTO SecurityGroupMembership VALUES (1, 2);
 INSERT INTO SecurityGroupMembership VALUES (2, 3);
@@ -34,7 +35,7 @@ INSERT INTO PasswordListACL (PasswordListID, MemberType, UserID, SecurityGroupID
 INSERT INTO PasswordListACL (PasswordListID, MemberType, UserID, SecurityGroupID, Permissions, MobileAccess) VALUES (3, 'User Account', 1, NULL, 'A', 0);
 INSERT INTO PasswordListACL (PasswordListID, MemberType, UserID, SecurityGroupID, Permissions, MobileAccess) VALUES (4, 'User Account', 1, NULL, 'V', 0);
 INSERT INTO PasswordListACL (PasswordListID, MemberType, UserID, SecurityGroupID, Permissions, MobileAccess) VALUES (1, 'User Account', 2, NULL, 'V', 0);
-INSERT INTO PasswordListACL (PasswordListID, MemberType, UserID, SecurityGroupID, Permissions, MobileAccess) VALUES (1, 'Local Security Group', NULL, 2, 'A', 0);
+INSERT INTO PasswordListACL (PasswordListID, MemberType, UserID, SecurityGroupID, SecurityGroupName, Permissions, MobileAccess) VALUES (1, 'Local Security Group', NULL, 2, 'Helpdesk', 'A', 0);
 INSERT INTO PasswordACL (PasswordListID, PasswordID, MemberType, UserID, SecurityGroupID, Permissions) VALUES (1, 1, 'User Account', 2, NULL, 'V');
 
 -- carol asks for Modify on list 1; dave for View on password 1.

@@ -55,13 +55,14 @@ CREATE TABLE Passwords (
     Title TEXT
 );
 
--- Access entries on a list: UserID is set for a user, SecurityGroupID for a group.
+-- Access entries on a list: UserID is set for a user, SecurityGroupID and SecurityGroupName for a group.
 CREATE TABLE PasswordListACL (
     ACLID INTEGER PRIMARY KEY,
     PasswordListID INTEGER,
     MemberType TEXT,
     UserID INTEGER,
     SecurityGroupID INTEGER,
+    SecurityGroupName TEXT,
     Permissions TEXT,
     ExpiryDate DATETIME,
     Notes TEXT,
@@ -76,6 +77,7 @@ CREATE TABLE PasswordACL (
     MemberType TEXT,
     UserID INTEGER,
     SecurityGroupID INTEGER,
+    SecurityGroupName TEXT,
     Permissions TEXT,
     ExpiryDate DATETIME,
     ExpireOnPasswordChange BOOLEAN,

@@ -78,8 +78,8 @@ Namespace Passwordstate
         ''' <summary>
         ''' Adds one access entry for a user ("User Account", intMemberID = UserID) or a security
         ''' group (intMemberID = SecurityGroupID). Returns False and adds nothing when that member
-        ''' already has an entry on the list. strExpiryDate "" means no expiry. The list and group
-        ''' names are not stored: they are read from their own tables.
+        ''' already has an entry on the list. strExpiryDate "" means no expiry. A group's entry
+        ''' keeps the group's name too.
         ''' </summary>
         Public Shared Function GrantListAccess(ByVal strMemberType As String, ByVal intMemberID As Integer, ByVal intPasswordListID As Integer, ByVal strPasswordList As String, ByVal strSecurityGroupName As String, ByVal strPermissions As String, ByVal strExpiryDate As String, ByVal strNotes As String, ByVal strMobileAccess As String) As Boolean
 
@@ -102,9 +102,9 @@ Namespace Passwordstate
                 expiryDate = CDate(strExpiryDate)
             End If
 
-            Database.Execute("INSERT INTO PasswordListACL (PasswordListID, MemberType, UserID, SecurityGroupID, Permissions, ExpiryDate, Notes, MobileAccess) " +
-                "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7)",
-                intPasswordListID, strMemberType, userID, securityGroupID, strPermissions, expiryDate, strNotes, CBool(strMobileAccess))
+            Database.Execute("INSERT INTO PasswordListACL (PasswordListID, MemberType, UserID, SecurityGroupID, SecurityGroupName, Permissions, ExpiryDate, Notes, MobileAccess) " +
+                "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8)",
+                intPasswordListID, strMemberType, userID, securityGroupID, Database.NullIfEmpty(strSecurityGroupName), strPermissions, expiryDate, strNotes, CBool(strMobileAccess))
             Return True
 
         End Function
