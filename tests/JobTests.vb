@@ -189,9 +189,7 @@ Public Class JobTests
     <Fact>
     Public Sub J17_SavesDualApprovalRequests()
         Dim page As Browser = Grant(Search(OpenList(), "Carol"), "GrantViewButton", "Carol Clark")
-        page.Fill("CountdownTimerRadioList", "YesCountdownTimer").PostBack("CountdownTimerRadioList_1")
-        page.Fill("SearchTextBox1", "Alan").Click("SearchButton1").SelectItems("SearchResultsListBox1", "Alan Admin")
-        page.Fill("SearchTextBox2", "Bob").Click("SearchButton2").SelectItems("SearchResultsListBox2", "Bob Brown")
+        ChooseApprovers(page, "Alan Admin", "Bob Brown")
         page.Fill("HA_Counter_Expires_In_Minutes", "5").Fill("HA_Counter_Expires_In_Seconds", "30").PostBack("SaveButton")
         Assert.EndsWith("/passwords/shared/viewpasswordlistpermissions.aspx", page.Location)
         Dim requests As DataTable = Rows("SELECT MemberType, PasswordListID, PasswordList, Permissions, Approver1_UserID, Approver1_Name, Approver2_UserID, Approver2_Name, CountdownMinutes, CountdownSeconds, UserID, UserName FROM HandshakeApprovalRequests")

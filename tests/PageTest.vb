@@ -31,6 +31,13 @@ Public MustInherit Class PageTest
         Return page.SelectItems("SearchResultsListBox", names).Click(button)
     End Function
 
+    ''' <summary>Turns dual approval on and picks the two approvers by search.</summary>
+    Protected Shared Function ChooseApprovers(ByVal page As Browser, ByVal primary As String, ByVal secondary As String) As Browser
+        page.Fill("CountdownTimerRadioList", "YesCountdownTimer").PostBack("CountdownTimerRadioList_1")
+        page.Fill("SearchTextBox1", primary.Split(" "c)(0)).Click("SearchButton1").SelectItems("SearchResultsListBox1", primary)
+        Return page.Fill("SearchTextBox2", secondary.Split(" "c)(0)).Click("SearchButton2").SelectItems("SearchResultsListBox2", secondary)
+    End Function
+
     Protected Function Rows(ByVal sql As String, ParamArray values As Object()) As DataTable
         Return site.Query(sql, values)
     End Function

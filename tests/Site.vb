@@ -10,7 +10,7 @@ Imports Mono.Data.Sqlite
 Public Class Site
     Implements IDisposable
 
-    Public Shared ReadOnly RepoRoot As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", ".."))
+    Public Shared ReadOnly RepoRoot As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(Site).Assembly.Location), "..", ".."))
     Public ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "addpermissions-" & Guid.NewGuid().ToString("N"))
     Public ReadOnly BaseUrl As String
     Private ReadOnly host As Process
