@@ -48,6 +48,18 @@ Namespace Passwordstate
 
         End Function
 
+        ''' <summary>
+        ''' An expiry date as the page passes it: "" (no expiry) becomes NULL, else the date.
+        ''' </summary>
+        Friend Shared Function DateOrNull(ByVal value As String) As Object
+
+            If value = "" Then
+                Return DBNull.Value
+            End If
+            Return CDate(value)
+
+        End Function
+
         Private Shared Function NewCommand(ByVal conn As SqliteConnection, ByVal sql As String, ByVal values() As Object) As SqliteCommand
 
             Dim cmd As New SqliteCommand(sql, conn)

@@ -12,11 +12,6 @@ Namespace Passwordstate
                                                       ByVal strUserID As String, ByVal strUserName As String, ByVal strSecurityGroupID As String, ByVal strSecurityGroupName As String,
                                                       ByVal strExpiryDate As String, ByVal blnExpireOnPasswordChange As Boolean, ByVal strNotes As String, ByVal blnOneTimeAccess As Boolean, ByVal blnMobileAccess As Boolean, ByVal blnResetExpiry As Boolean)
 
-            Dim expiryDate As Object = DBNull.Value
-            If strExpiryDate <> "" Then
-                expiryDate = CDate(strExpiryDate)
-            End If
-
             Database.Execute("INSERT INTO HandshakeApprovalRequests (MemberType, PasswordListID, PasswordList, PasswordID, Title, Permissions, " +
                 "Approver1_UserID, Approver1_Name, Approver2_UserID, Approver2_Name, CountdownMinutes, CountdownSeconds, " +
                 "UserID, UserName, SecurityGroupID, SecurityGroupName, ExpiryDate, ExpireOnPasswordChange, Notes, OneTimeAccess, MobileAccess, ResetExpiry, RequestDate) " +
@@ -24,7 +19,7 @@ Namespace Passwordstate
                 strMemberType, intPasswordListID, strPasswordList, Database.NullIfEmpty(strPasswordID), strTitle, strPermissions,
                 strApprover1_UserID, strApprover1_Name, strApprover2_UserID, strApprover2_Name, strCountdownMinutes, strCountdownSeconds,
                 Database.NullIfEmpty(strUserID), strUserName, Database.NullIfEmpty(strSecurityGroupID), strSecurityGroupName,
-                expiryDate, blnExpireOnPasswordChange, strNotes, blnOneTimeAccess, blnMobileAccess, blnResetExpiry, DateTime.Now)
+                Database.DateOrNull(strExpiryDate), blnExpireOnPasswordChange, strNotes, blnOneTimeAccess, blnMobileAccess, blnResetExpiry, DateTime.Now)
 
         End Sub
 

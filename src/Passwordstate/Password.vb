@@ -36,14 +36,9 @@ Namespace Passwordstate
                 Return False
             End If
 
-            Dim expiryDate As Object = DBNull.Value
-            If strExpiryDate <> "" Then
-                expiryDate = CDate(strExpiryDate)
-            End If
-
             Database.Execute("INSERT INTO PasswordACL (PasswordListID, PasswordID, MemberType, UserID, SecurityGroupID, SecurityGroupName, Permissions, ExpiryDate, ExpireOnPasswordChange, Notes, OneTimeAccess, ResetExpiry) " +
                 "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11)",
-                intPasswordListID, intPasswordID, strMemberType, userID, securityGroupID, Database.NullIfEmpty(strSecurityGroupName), strPermissions, expiryDate, CBool(strExpireOnPasswordChange), strNotes, blnOneTimeAccess, blnResetExpiry)
+                intPasswordListID, intPasswordID, strMemberType, userID, securityGroupID, Database.NullIfEmpty(strSecurityGroupName), strPermissions, Database.DateOrNull(strExpiryDate), CBool(strExpireOnPasswordChange), strNotes, blnOneTimeAccess, blnResetExpiry)
             Return True
 
         End Function

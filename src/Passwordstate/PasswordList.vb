@@ -97,14 +97,9 @@ Namespace Passwordstate
                 Return False
             End If
 
-            Dim expiryDate As Object = DBNull.Value
-            If strExpiryDate <> "" Then
-                expiryDate = CDate(strExpiryDate)
-            End If
-
             Database.Execute("INSERT INTO PasswordListACL (PasswordListID, MemberType, UserID, SecurityGroupID, SecurityGroupName, Permissions, ExpiryDate, Notes, MobileAccess) " +
                 "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8)",
-                intPasswordListID, strMemberType, userID, securityGroupID, Database.NullIfEmpty(strSecurityGroupName), strPermissions, expiryDate, strNotes, CBool(strMobileAccess))
+                intPasswordListID, strMemberType, userID, securityGroupID, Database.NullIfEmpty(strSecurityGroupName), strPermissions, Database.DateOrNull(strExpiryDate), strNotes, CBool(strMobileAccess))
             Return True
 
         End Function
