@@ -632,6 +632,8 @@ Public Class passwords_Shared_addpermissions
 
             If blnUsersFound = False Then
                 StatusLabel.Text = "Status: No user details found"
+            Else
+                StatusLabel.Text = "Status: "
             End If
 
         End If
@@ -713,6 +715,8 @@ Public Class passwords_Shared_addpermissions
 
             If blnSecurityGroupsFound = False Then
                 StatusLabel.Text = "Status: No Security Group found"
+            Else
+                StatusLabel.Text = "Status: "
             End If
 
         End If
@@ -912,12 +916,12 @@ Public Class passwords_Shared_addpermissions
                 Validator_TBA_Expires_In_Minutes.Enabled = True
 
                 ' Expires_In adds days, then hours, then minutes to the current time. Example: 2
-                ' days, 3 hours and 30 minutes at 10:00 gives 13:30 two days later. Each box must
-                ' hold a whole number, since empty text makes the conversion throw. The running
-                ' value is held as a string and converted between steps with the current culture.
-                strExpirationDate = DateAdd(DateInterval.Day, CType(TBA_Expires_In_Days.Text, Integer), Common.GetCurrentDateTime())
-                strExpirationDate = DateAdd(DateInterval.Hour, CType(TBA_Expires_In_Hours.Text, Integer), CDate(strExpirationDate))
-                strExpirationDate = DateAdd(DateInterval.Minute, CType(TBA_Expires_In_Minutes.Text, Integer), CDate(strExpirationDate))
+                ' days, 3 hours and 30 minutes at 10:00 gives 13:30 two days later. An empty box
+                ' counts as 0. The running value is held as a string and converted between steps
+                ' with the current culture.
+                strExpirationDate = DateAdd(DateInterval.Day, Val(TBA_Expires_In_Days.Text), Common.GetCurrentDateTime())
+                strExpirationDate = DateAdd(DateInterval.Hour, Val(TBA_Expires_In_Hours.Text), CDate(strExpirationDate))
+                strExpirationDate = DateAdd(DateInterval.Minute, Val(TBA_Expires_In_Minutes.Text), CDate(strExpirationDate))
 
             Case "Expires_At"
                 Validator_TBA_Expires_In_Days.Enabled = False
@@ -1104,9 +1108,9 @@ Public Class passwords_Shared_addpermissions
                 Validator_TBA_Expires_In_Hours.Enabled = True
                 Validator_TBA_Expires_In_Minutes.Enabled = True
 
-                strExpirationDate = DateAdd(DateInterval.Day, CType(TBA_Expires_In_Days.Text, Integer), Common.GetCurrentDateTime())
-                strExpirationDate = DateAdd(DateInterval.Hour, CType(TBA_Expires_In_Hours.Text, Integer), CDate(strExpirationDate))
-                strExpirationDate = DateAdd(DateInterval.Minute, CType(TBA_Expires_In_Minutes.Text, Integer), CDate(strExpirationDate))
+                strExpirationDate = DateAdd(DateInterval.Day, Val(TBA_Expires_In_Days.Text), Common.GetCurrentDateTime())
+                strExpirationDate = DateAdd(DateInterval.Hour, Val(TBA_Expires_In_Hours.Text), CDate(strExpirationDate))
+                strExpirationDate = DateAdd(DateInterval.Minute, Val(TBA_Expires_In_Minutes.Text), CDate(strExpirationDate))
 
             Case "Expires_At"
                 Validator_TBA_Expires_In_Days.Enabled = False
@@ -1351,11 +1355,13 @@ Public Class passwords_Shared_addpermissions
 
     ''' <summary>
     ''' This button is enabled only while searching groups, so the selected item carries
-    ''' SecurityGroupID. An item must be selected.
+    ''' SecurityGroupID. With no item selected nothing is kept.
     ''' </summary>
     Protected Sub ViewDetailsButton_Click(ByVal sender As Object, ByVal e As System.Web.UI.ImageClickEventArgs) Handles ViewDetailsButton.Click
 
-        Session("SecurityGroupID") = SearchResultsListBox.SelectedItem.Attributes("SecurityGroupID")
+        If Not SearchResultsListBox.SelectedItem Is Nothing Then
+            Session("SecurityGroupID") = SearchResultsListBox.SelectedItem.Attributes("SecurityGroupID")
+        End If
 
     End Sub
 

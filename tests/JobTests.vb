@@ -79,6 +79,8 @@ Public Class JobTests
     Public Sub J08_ViewsTheMembersOfTheSelectedGroup()
         Dim page As Browser = Search(OpenList(), "Helpdesk", True)
         Assert.Contains("onclick=""viewSecurityGroupMembership();""", page.Tag("ViewDetailsButton"))
+        Assert.Equal(200, page.Click("ViewDetailsButton").Status)
+        Assert.Contains("listBox1.get_selectedItem() == null", page.Html)
         page.SelectItems("SearchResultsListBox", "Helpdesk").Click("ViewDetailsButton")
         Assert.Equal(200, page.Status)
         Assert.Contains("function viewSecurityGroupMembership()", page.Html)

@@ -47,6 +47,7 @@ Public Class RuleTests
         Dim page As Browser = Search(OpenList(), "Dave")
         Assert.Empty(page.Items("SearchResultsListBox"))
         Assert.Contains("Status: No user details found", page.Html)
+        Assert.DoesNotContain("Status: No user details found", Search(page, "carol").Html)
         Assert.Equal({"Bob Brown"}, Search(OpenList(), "bob").Items("SearchResultsListBox"))
         site.Execute("UPDATE SystemSettings SET RestrictUserSearchToCommonGroups = 1")
         Assert.Equal({"Alan Admin", "Bob Brown"}, Search(OpenList(), "*").Items("SearchResultsListBox"))
@@ -58,6 +59,7 @@ Public Class RuleTests
         Dim page As Browser = Search(OpenList(), "Nobody", True)
         Assert.Empty(page.Items("SearchResultsListBox"))
         Assert.Contains("Status: No Security Group found", page.Html)
+        Assert.DoesNotContain("Status: No Security Group found", Search(page, "Helpdesk").Html)
     End Sub
 
     <Fact>
@@ -101,6 +103,13 @@ Public Class RuleTests
         Dim expected As DateTime = DateTime.Now.AddDays(2).AddHours(3).AddMinutes(30)
         page.Fill("TBA_Expires_In_Days", "2").Fill("TBA_Expires_In_Hours", "3").Fill("TBA_Expires_In_Minutes", "30").PostBack("SaveButton")
         Dim expiry As DateTime = CDate(Rows("SELECT ExpiryDate FROM PasswordListACL WHERE UserID = 3").Rows(0)(0))
+        Assert.InRange(expiry, expected.AddMinutes(-2), expected.AddMinutes(2))
+
+        ' An empty box counts as 0 (list 2 requires time-based access, so In is chosen).
+        page = Grant(Search(Open("PasswordListID=2&NavFrom=PasswordLists"), "Bob"), "GrantViewButton", "Bob Brown")
+        expected = DateTime.Now.AddHours(5)
+        page.Fill("TBA_Expires_In_Days", "").Fill("TBA_Expires_In_Hours", "5").Fill("TBA_Expires_In_Minutes", "").PostBack("SaveButton")
+        expiry = CDate(Rows("SELECT ExpiryDate FROM PasswordListACL WHERE PasswordListID = 2 AND UserID = 2").Rows(0)(0))
         Assert.InRange(expiry, expected.AddMinutes(-2), expected.AddMinutes(2))
 
         page = Grant(Search(Open("PasswordListID=1&PasswordID=1"), "Carol"), "GrantViewButton", "Carol Clark")

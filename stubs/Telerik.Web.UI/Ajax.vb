@@ -1,6 +1,7 @@
 ' Stand-in for the Telerik ASP.NET AJAX control library, written from how this project's page calls it.
 ' Full postbacks take the place of AJAX: the manager and the panels only render plain markup, the
-' script manager supplies the one client call the page makes ($find(id).get_items().get_count()).
+' script manager supplies the client calls the page makes ($find(id).get_items().get_count() and
+' $find(id).get_selectedItem()).
 Namespace Telerik.Web.UI
 
     ' Renders nothing; Alert shows its text in a browser alert once the page is back.
@@ -79,7 +80,8 @@ Namespace Telerik.Web.UI
     End Class
 
     ' Renders the client function $find(id): for the element with that id it answers
-    ' get_items().get_count() with its number of <option> elements, counted at each call.
+    ' get_items().get_count() with its number of <option> elements, counted at each call, and
+    ' get_selectedItem() with its first selected <option>, or null.
     Public Class RadScriptManager
         Inherits Control
 
@@ -92,7 +94,11 @@ Namespace Telerik.Web.UI
                 "  return { get_items: function () { return { get_count: function () {" & vbLf &
                 "    var e = document.getElementById(id);" & vbLf &
                 "    return e ? e.getElementsByTagName('option').length : 0;" & vbLf &
-                "  } }; } };" & vbLf &
+                "  } }; }," & vbLf &
+                "  get_selectedItem: function () {" & vbLf &
+                "    var e = document.getElementById(id);" & vbLf &
+                "    return e && e.selectedIndex >= 0 ? e.options[e.selectedIndex] : null;" & vbLf &
+                "  } };" & vbLf &
                 "}" & vbLf &
                 "</script>")
         End Sub
