@@ -39,7 +39,7 @@ Partial Public Class passwords_shared_addpermissions_aspx
         Dim __ctrl As New HtmlControls.HtmlGenericControl("div")
         Me.MobileAccessDiv = __ctrl
         __ctrl.ID = "MobileAccessDiv"
-        Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(Me.__BuildControl__control70())
         __parser.AddParsedSubObject(Me.__BuildControlImage7())
         __parser.AddParsedSubObject(Me.__BuildControl__control71())
@@ -107,7 +107,7 @@ Partial Public Class passwords_shared_addpermissions_aspx
         Me.AccessPermissionsPage = __ctrl
         __ctrl.ApplyStyleSheetSkin(Me)
         __ctrl.ID = "AccessPermissionsPage"
-        Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(Me.__BuildControl__control42())
         __parser.AddParsedSubObject(Me.__BuildControlSites())
         __parser.AddParsedSubObject(Me.__BuildControl__control43())

@@ -106,7 +106,7 @@ Partial Public Class passwords_shared_addpermissions_aspx
         ctrl.ID = "ResetPasswordAccessExpiresDIV"
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("style", "padding-left: 10px;")
         Dim child1 As Global.System.Web.UI.LiteralControl = Me.__BuildControl__control97()
-        Dim parser As Global.System.Web.UI.IParserAccessor = CType(ctrl, Global.System.Web.UI.IParserAccessor)
+        Dim parser As Global.System.Web.UI.IParserAccessor = ctrl
         parser.AddParsedSubObject(child1)
         Dim child2 As Global.System.Web.UI.WebControls.CheckBox = Me.__BuildControlResetPasswordAccessExpires()
         parser.AddParsedSubObject(child2)
@@ -174,7 +174,7 @@ Partial Public Class passwords_shared_addpermissions_aspx
         ctrl.ID = "OnPasswordChangeFieldSet"
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 620px; height: 85px;")
         Dim child1 As Global.System.Web.UI.LiteralControl = Me.__BuildControl__control100()
-        Dim parser As Global.System.Web.UI.IParserAccessor = CType(ctrl, Global.System.Web.UI.IParserAccessor)
+        Dim parser As Global.System.Web.UI.IParserAccessor = ctrl
         parser.AddParsedSubObject(child1)
         Dim child2 As Global.System.Web.UI.WebControls.Image = Me.__BuildControlImage3()
         parser.AddParsedSubObject(child2)
@@ -247,7 +247,7 @@ Partial Public Class passwords_shared_addpermissions_aspx
         ctrl.ID = "OneTimeAccessFieldset"
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 620px;")
         Dim child1 As Global.System.Web.UI.LiteralControl = Me.__BuildControl__control104()
-        Dim parser As Global.System.Web.UI.IParserAccessor = CType(ctrl, Global.System.Web.UI.IParserAccessor)
+        Dim parser As Global.System.Web.UI.IParserAccessor = ctrl
         parser.AddParsedSubObject(child1)
         Dim child2 As Global.System.Web.UI.WebControls.Image = Me.__BuildControlImage6()
         parser.AddParsedSubObject(child2)
@@ -275,7 +275,7 @@ Partial Public Class passwords_shared_addpermissions_aspx
         ctrl.ApplyStyleSheetSkin(Me)
         ctrl.ID = "TimeBasedAccessPage"
         Dim child1 As Global.System.Web.UI.LiteralControl = Me.__BuildControl__control80()
-        Dim parser As Global.System.Web.UI.IParserAccessor = CType(ctrl, Global.System.Web.UI.IParserAccessor)
+        Dim parser As Global.System.Web.UI.IParserAccessor = ctrl
         parser.AddParsedSubObject(child1)
         Dim child2 As Global.Telerik.Web.UI.RadCodeBlock = Me.__BuildControlRadCodeBlock3()
         parser.AddParsedSubObject(child2)

@@ -360,7 +360,7 @@ Partial Public Class passwords_shared_addpermissions_aspx
         __ctrl.ID = "RadAjaxPanel1"
         __ctrl.Width = New Global.System.Web.UI.WebControls.Unit(220.0R, Global.System.Web.UI.WebControls.UnitType.Pixel)
         Dim leadingLiteral As Global.System.Web.UI.LiteralControl = Me.__BuildControl__control52()
-        Dim __parser As Global.System.Web.UI.IParserAccessor = CType(__ctrl, Global.System.Web.UI.IParserAccessor)
+        Dim __parser As Global.System.Web.UI.IParserAccessor = __ctrl
         __parser.AddParsedSubObject(leadingLiteral)
         Dim resultsListBox As Global.Telerik.Web.UI.RadListBox = Me.__BuildControlSearchResultsListBox()
         __parser.AddParsedSubObject(resultsListBox)
