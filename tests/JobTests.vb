@@ -1,4 +1,4 @@
-''' <summary>One test for each job of the page (J1-J21), through the page as the host serves it.</summary>
+''' <summary>One test for each job of the page, through the page as the host serves it.</summary>
 <Collection("site")>
 Public Class JobTests
     Inherits PageTest
@@ -8,7 +8,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J01_OpensAListWithItsPolicyNameAndSites()
+    Public Sub OpensAListWithItsPolicyNameAndSites()
         Dim page As Browser = Open("PasswordListID=2&NavFrom=PasswordLists")
         Assert.Equal(200, page.Status)
         Assert.Contains("#336699", page.Html)
@@ -21,7 +21,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J02_OpensAPasswordWithTitleAndPasswordOptions()
+    Public Sub OpensAPasswordWithTitleAndPasswordOptions()
         Dim page As Browser = Open("PasswordListID=1&PasswordID=1")
         Assert.Contains("<strong>'Root Server (Servers)'</strong> Password,", page.Html)
         Assert.Contains("disabled", page.Tag("GrantListAdminButton"))
@@ -33,14 +33,14 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J03_OpensFromTheAdministrationAreaWithoutListAccess()
+    Public Sub OpensFromTheAdministrationAreaWithoutListAccess()
         Dim page As Browser = Open("PasswordListID=5&NavFrom=PasswordLists&NavigatedFromAdministration=True")
         Assert.Equal(200, page.Status)
         Assert.Contains("<strong>'Secret'</strong> Password List", page.Html)
     End Sub
 
     <Fact>
-    Public Sub J04_ReviewsAPendingAccessRequest()
+    Public Sub ReviewsAPendingAccessRequest()
         Dim page As Browser = Open("AccessRequestID=1&AccessRequest=True&NavFrom=PasswordLists&NavFromEmail=True")
         Assert.Equal({"Carol Clark"}, page.Items("ModifyPasswordsAccessListBox"))
         Assert.Empty(page.Items("ViewPasswordsAccessListBox"))
@@ -52,19 +52,19 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J05_SearchesUsersOfTheSelectedSite()
+    Public Sub SearchesUsersOfTheSelectedSite()
         Dim page As Browser = Search(OpenList(), "*")
         Assert.Equal({"Alan Admin", "Bob Brown", "Carol Clark"}, page.Items("SearchResultsListBox"))
     End Sub
 
     <Fact>
-    Public Sub J06_SearchesSecurityGroups()
+    Public Sub SearchesSecurityGroups()
         Dim page As Browser = Search(OpenList(), "*", True)
         Assert.Equal({"Auditors", "Domain Admins", "Helpdesk"}, page.Items("SearchResultsListBox"))
     End Sub
 
     <Fact>
-    Public Sub J07_SwitchingUsersAndGroupsClearsResults()
+    Public Sub SwitchingUsersAndGroupsClearsResults()
         Dim page As Browser = Search(OpenList(), "*")
         Assert.Contains("aspNetDisabled", page.Tag("ViewDetailsButton"))
         page.Fill("SearchForRadioButton", "Security Group").PostBack("SearchForRadioButton_1")
@@ -76,7 +76,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J08_ViewsTheMembersOfTheSelectedGroup()
+    Public Sub ViewsTheMembersOfTheSelectedGroup()
         Dim page As Browser = Search(OpenList(), "Helpdesk", True)
         Assert.Contains("onclick=""viewSecurityGroupMembership();""", page.Tag("ViewDetailsButton"))
         Assert.Equal(200, page.Click("ViewDetailsButton").Status)
@@ -88,7 +88,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J09_ARemoteSiteAllowsViewOnly()
+    Public Sub ARemoteSiteAllowsViewOnly()
         site.Execute("UPDATE UserAccounts SET SiteID = 1 WHERE UserID = 1")
         Dim page As Browser = Search(OpenList(), "*")
         Assert.Equal({"Internal", "Remote Office"}, page.Items("Sites"))
@@ -103,7 +103,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J10_GrantsMoveTheSelectedResultsSorted()
+    Public Sub GrantsMoveTheSelectedResultsSorted()
         Dim page As Browser = Grant(Search(OpenList(), "*"), "GrantViewButton", "Carol Clark", "Bob Brown")
         Assert.Equal({"Bob Brown", "Carol Clark"}, page.Items("ViewPasswordsAccessListBox"))
         Assert.Equal({"Alan Admin"}, page.Items("SearchResultsListBox"))
@@ -113,7 +113,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J11_RevokesMoveEntriesBackToTheResults()
+    Public Sub RevokesMoveEntriesBackToTheResults()
         Dim page As Browser = Grant(Search(OpenList(), "*"), "GrantListAdminButton", "Bob Brown", "Carol Clark")
         page.SelectItems("ListAdminAccessListBox", "Bob Brown").Click("RevokeListAdminButton")
         Assert.Equal({"Carol Clark"}, page.Items("ListAdminAccessListBox"))
@@ -121,7 +121,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J12_ExpiryChoiceOpensItsInputs()
+    Public Sub ExpiryChoiceOpensItsInputs()
         Dim page As Browser = OpenList()
         Assert.Contains("disabled", page.Tag("TBA_Expires_In_Days"))
         page.Fill("TimeBasedRadioList", "Expires_In").PostBack("TimeBasedRadioList_1")
@@ -135,7 +135,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J13_HandshakeChoiceOpensTheCountdown()
+    Public Sub HandshakeChoiceOpensTheCountdown()
         Dim page As Browser = OpenList()
         page.Fill("CountdownTimerRadioList", "YesCountdownTimer").PostBack("CountdownTimerRadioList_1")
         Assert.DoesNotContain("disabled", page.Tag("HA_Counter_Expires_In_Minutes"))
@@ -145,7 +145,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J14_SearchesTheApprovers()
+    Public Sub SearchesTheApprovers()
         Dim page As Browser = OpenList().Fill("SearchTextBox1", "*").Click("SearchButton1")
         Assert.Equal({"Alan Admin", "Bob Brown", "Carol Clark"}, page.Items("SearchResultsListBox1"))
         page.Fill("SearchTextBox2", "bob").Click("SearchButton2")
@@ -153,7 +153,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J15_SavesListGrantsDirectly()
+    Public Sub SavesListGrantsDirectly()
         Dim page As Browser = Grant(Search(OpenList(), "Carol"), "GrantViewButton", "Carol Clark")
         Search(page, "*", True)
         Grant(page, "GrantModifyButton", "Domain Admins")
@@ -173,7 +173,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J16_SavesPasswordGrantsDirectly()
+    Public Sub SavesPasswordGrantsDirectly()
         Dim page As Browser = Grant(Search(Open("PasswordListID=1&PasswordID=1"), "Carol"), "GrantViewButton", "Carol Clark")
         Search(page, "Helpdesk", True)
         Grant(page, "GrantModifyButton", "Helpdesk")
@@ -189,7 +189,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J17_SavesDualApprovalRequests()
+    Public Sub SavesDualApprovalRequests()
         Dim page As Browser = Grant(Search(OpenList(), "Carol"), "GrantViewButton", "Carol Clark")
         ChooseApprovers(page, "Alan Admin", "Bob Brown")
         page.Fill("HA_Counter_Expires_In_Minutes", "5").Fill("HA_Counter_Expires_In_Seconds", "30").PostBack("SaveButton")
@@ -201,7 +201,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J18_ApprovesAnAccessRequest()
+    Public Sub ApprovesAnAccessRequest()
         Dim page As Browser = Open("AccessRequestID=1&AccessRequest=True&NavFrom=PasswordLists&NavFromEmail=True").PostBack("SaveButton2")
         Assert.EndsWith("/passwords/shared/accessrequestcompleted2.aspx?NavFromEmail=True", page.Location)
         Assert.Equal(0, Rows("SELECT * FROM AccessRequests WHERE AccessRequestID = 1").Rows.Count)
@@ -209,20 +209,20 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J19_DeniesAnAccessRequest()
+    Public Sub DeniesAnAccessRequest()
         Dim page As Browser = Open("AccessRequestID=1&AccessRequest=True&NavFrom=PasswordLists&NavFromEmail=True").PostBack("DenyRequestButton")
         Assert.EndsWith("/passwords/shared/accessrequestdenied.aspx?AccessRequestID=1&NavFromEmail=True", page.Location)
         Assert.Equal(1, Rows("SELECT * FROM AccessRequests WHERE AccessRequestID = 1").Rows.Count)
     End Sub
 
     <Fact>
-    Public Sub J20_CancelGoesBackToThePermissionsPage()
+    Public Sub CancelGoesBackToThePermissionsPage()
         Assert.EndsWith("/passwords/shared/viewpasswordlistpermissions.aspx", OpenList().PostBack("CancelButton").Location)
         Assert.EndsWith("/passwords/shared/viewpasswordpermissions.aspx", Open("PasswordListID=1&PasswordID=1").PostBack("CancelButton").Location)
     End Sub
 
     <Fact>
-    Public Sub J21_SaveRunsTheClientSideValidation()
+    Public Sub SaveRunsTheClientSideValidation()
         Dim page As Browser = OpenList()
         Assert.Contains("onclick=""return clientSideValidation();""", page.Tag("SaveButton"))
         Assert.Contains("function clientSideValidation()", page.Html)
